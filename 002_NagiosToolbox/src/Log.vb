@@ -1,0 +1,9 @@
+Module Log
+    Public Sub writeLog(ByVal text As String)
+        Dim sDate As String = DateTime.Now.ToString
+        formMain.lstLog.Items.Add(sDate & " - " & text)
+        If formMain.chkWriteLogfile.Checked = True Then
+
+        End If
+    End Sub
+End Module
