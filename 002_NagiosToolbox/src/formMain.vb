@@ -302,7 +302,7 @@ Public Class formMain
         Log.writeLog("Update operation (" + UpdateText + ") started")
         ' radioUpdateMultipleHosts.Checked equals Not radioUpdateSingleHost.Checked, because both
         ' buttons share one group box.
-        Call update.do_update(UpdateOperation, radioUpdateMultipleHosts.Checked)
+        Call do_update(UpdateOperation, radioUpdateMultipleHosts.Checked)
         'Log message
         Log.writeLog("Update operation ended")
 
