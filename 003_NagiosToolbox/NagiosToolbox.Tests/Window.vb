@@ -10,4 +10,18 @@ Module Window
         If Not form.Visible Then form.Show()
         Return form
     End Function
+
+    ''' <summary>The main form with no servers, an empty log, no log file and no notifications.</summary>
+    Public Function Fresh() As formMain
+        Dim form As formMain = Main()
+        form.chkNotifications.Checked = False
+        form.chkWriteLogfile.Checked = False
+        form.lstLog.Items.Clear()
+        form.DataGridViewServers.Rows.Clear()
+        Return form
+    End Function
+
+    Public Function Logged(ByVal text As String) As Boolean
+        Return Main().lstLog.Items.Cast(Of Object)().Any(Function(entry) entry.ToString().Contains(text))
+    End Function
 End Module

@@ -64,8 +64,8 @@ Module file_drive_operations
     End Function
 
     ''' <summary>
-    ''' Grid columns are read by position: 0 is the check box, 1 the server, 2 the user, 3 the
-    ''' domain and 4 the password.
+    ''' Grid columns are read by position: 0 is the check box, 1 the server, 3 the user, 4 the
+    ''' domain and 5 the password.
     ''' </summary>
     Function DeleteMultipleFiles() As Integer
 
@@ -83,23 +83,23 @@ Module file_drive_operations
                 For row = 0 To formMain.DataGridViewServers.Rows.Count - 1
                     If CBool(formMain.DataGridViewServers.Rows(row).Cells(0).Value) = True Then
 
-                        ' A Nothing cell in columns 1 to 4 throws here, which ends the whole loop,
-                        ' so later rows are not processed.
+                        ' A Nothing cell in columns 1, 3, 4 or 5 throws here, which ends the whole
+                        ' loop, so later rows are not processed.
                         serverName = formMain.DataGridViewServers.Rows(row).Cells(1).Value.ToString
 
-                        cred.Username = formMain.DataGridViewServers.Rows(row).Cells(2).Value.ToString
-                        cred.Domainname = formMain.DataGridViewServers.Rows(row).Cells(3).Value.ToString
-                        cred.Password = formMain.DataGridViewServers.Rows(row).Cells(4).Value.ToString
+                        cred.Username = formMain.DataGridViewServers.Rows(row).Cells(3).Value.ToString
+                        cred.Domainname = formMain.DataGridViewServers.Rows(row).Cells(4).Value.ToString
+                        cred.Password = formMain.DataGridViewServers.Rows(row).Cells(5).Value.ToString
 
                         ' For each checked row the service is stopped before the log is deleted
                         ' and started again afterwards, all under that row's credentials.
                         cred.activate()
                         operate_service("STOP", formMain.txtServiceName.Text, serverName, False)
 
-                        ' The log path is appended directly to the server name, so it must begin
-                        ' with a backslash. For example, "srv1" and "\c$\log.txt" give
-                        ' "\\srv1\c$\log.txt".
-                        DeleteFile("\\" & serverName & formMain.txtlogfile.Text, False)
+                        ' The log file name is taken in the root directory, as for a single host.
+                        ' For example, "srv1", "\c$\agent" and "log.txt" give
+                        ' "\\srv1\c$\agent\log.txt".
+                        DeleteFile("\\" & serverName & formMain.txtPath.Text & "\" & formMain.txtlogfile.Text, False)
 
                         operate_service("START", formMain.txtServiceName.Text, serverName, False)
                         cred.deactivate()
@@ -162,7 +162,7 @@ Module file_drive_operations
         Try
             For Each File In files
                 ' For example, "C:\a\b.txt" gives k = 4 and the name "b.txt".
-                k = File.LastIndexOf("\")
+                k = File.LastIndexOfAny(New Char() {"\"c, "/"c})
                 destfilename = File.Substring(k + 1, File.Length - (k + 1))
 
                 ' copyFile logs its own errors, so one failing file does not stop the remaining
@@ -204,7 +204,7 @@ Module file_drive_operations
             For i = 0 To DirInfo.GetUpperBound(0)
                 Dim k As Integer
                 Dim subdirname As String
-                k = DirInfo(i).LastIndexOf("\")
+                k = DirInfo(i).LastIndexOfAny(New Char() {"\"c, "/"c})
                 subdirname = DirInfo(i).Substring(k + 1, DirInfo(i).Length - (k + 1))
                 Directory.CreateDirectory(destDir & subdirname)
                 RecursiveCopyFiles(DirInfo(i), _
@@ -218,7 +218,7 @@ Module file_drive_operations
         DirInfo = Directory.GetFiles(sourceDir)
         For j = 0 To DirInfo.GetUpperBound(0)
             Dim k As Integer
-            k = DirInfo(j).LastIndexOf("\")
+            k = DirInfo(j).LastIndexOfAny(New Char() {"\"c, "/"c})
             filename = DirInfo(j).Substring(k + 1, DirInfo(j).Length - (k + 1))
 
             Dim myErr As Exception

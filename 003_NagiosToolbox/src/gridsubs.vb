@@ -115,7 +115,7 @@ Module gridsubs
                             nuc.Domainname = formMain.DataGridViewServers.Rows(i).Cells(4).Value.ToString
                         End If
                         nuc.Username = formMain.DataGridViewServers.Rows(i).Cells(3).Value.ToString
-                        nuc.Password = formMain.DataGridViewServers.Rows(i).Cells(4).Value.ToString
+                        nuc.Password = formMain.DataGridViewServers.Rows(i).Cells(5).Value.ToString
 
                         nuc.activate()
 
