@@ -89,14 +89,14 @@ Module file_drive_operations
                         ' The service is stopped before its log file is deleted and started again
                         ' afterwards. DeleteFile catches its own errors, so the restart still runs
                         ' when the deletion fails.
-                        operate_service(False, formMain.txtServiceName.Text, server, False)
+                        operate_service("STOP", formMain.txtServiceName.Text, server, False)
 
                         ' The log file path is appended directly after "c$", so it must start with
                         ' a backslash. For example, server "srv1" and "\app\svc.log" give
                         ' "\\srv1\c$\app\svc.log".
                         DeleteFile("\\" & server & "\" & "c$" & formMain.txtlogfile.Text, False)
 
-                        operate_service(True, formMain.txtServiceName.Text, server, False)
+                        operate_service("START", formMain.txtServiceName.Text, server, False)
                         uc.deactivate()
                     End If
                 Next
@@ -155,9 +155,9 @@ Module file_drive_operations
         Dim filename As String
         Try
             For Each s In files
-                ' The file name is the text after the last backslash, so "C:\a\b.txt" gives
-                ' "b.txt".
-                d = s.LastIndexOf("\")
+                ' The file name is the text after the last backslash or slash, so
+                ' "C:\a\b.txt" gives "b.txt".
+                d = s.LastIndexOfAny(New Char() {"\"c, "/"c})
                 filename = s.Substring(d + 1, s.Length - (d + 1))
                 copyFile(s, destinationpath & "\" & filename, overwrite)
             Next
@@ -181,7 +181,7 @@ Module file_drive_operations
         If fRecursive Then
             dirList = System.IO.Directory.GetDirectories(sourceDir)
             For y = 0 To dirList.GetUpperBound(0)
-                Dim z As Integer = dirList(y).LastIndexOf("\")
+                Dim z As Integer = dirList(y).LastIndexOfAny(New Char() {"\"c, "/"c})
 
                 Dim dirname As String = dirList(y).Substring(z + 1, dirList(y).Length - (z + 1))
 
@@ -195,7 +195,7 @@ Module file_drive_operations
         '  destination of the file/directory = root of destination directory (something like "C:\Temp\") + filename of the file/directory which is located in sourceDirectory
         filedirList = System.IO.Directory.GetFiles(sourceDir)
         For y = 0 To filedirList.GetUpperBound(0)
-            Dim z As Integer = filedirList(y).LastIndexOf("\")
+            Dim z As Integer = filedirList(y).LastIndexOfAny(New Char() {"\"c, "/"c})
 
             Dim filename As String = filedirList(y).Substring(z + 1, filedirList(y).Length - (z + 1))
             ' A file that fails to copy is skipped without logging, and the rest are still copied.

@@ -15,7 +15,7 @@ Public Class formMain
 
     End Sub
 
-    Private Sub btnBrowseDirectory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBrowseDirectory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseDirectory.Click
         Dim openfolder As New FolderBrowserDialog 'Open Folder Dialog
         ' Show folder browser dialog
         openfolder.ShowDialog()
@@ -398,6 +398,11 @@ Public Class formMain
 
         txtPSCPLocation.Text = openfile.FileName
         openfile = Nothing
+    End Sub
+
+    Private Sub btnClearLogfile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClearLogfile.Click
+        'Clear listbox (log)
+        lstLog.Items.Clear()
     End Sub
 
     Private Sub comboSingleHost_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboSingleHost.SelectedIndexChanged

@@ -10,10 +10,9 @@ Module serviceoperations
 		Dim svCntrl As New ServiceController
 
 		formMain.Cursor = Cursors.WaitCursor
-		If formMain.radioUpdateSingleHost.Checked = True Then
-			svCntrl.MachineName = System.Net.Dns.GetHostEntry(machine).HostName
-			svCntrl.ServiceName = svcname
 			Try
+				svCntrl.MachineName = System.Net.Dns.GetHostEntry(machine).HostName
+				svCntrl.ServiceName = svcname
 				Select Case UCase(operation)
 					Case "START"
 						svCntrl.Start()
@@ -36,7 +35,6 @@ Module serviceoperations
 						 "Service    : " & svCntrl.ServiceName & vbNewLine & _
 						 "Error        : " & ex.Message.ToString)
 			End Try
-		End If
 
 		formMain.Cursor = Cursors.Default
 	End Sub

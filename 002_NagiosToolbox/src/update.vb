@@ -78,7 +78,7 @@ Module update
 
                 Case 4
                     operate_service("STOP", formMain.txtServiceName.Text, host, False)
-                    localSourcePath = remoteNagiosPath & formMain.txtServiceName.Text.ToString
+                    localSourcePath = remoteNagiosPath & formMain.txtServiceFilename.Text.ToString
                     remoteTargetPath = "\\" & host & "\C$" & formMain.txtPath.Text.ToString & "\bin\" & formMain.txtServiceFilename.Text.ToString
                     copyFile(localSourcePath, remoteTargetPath, True)
                     operate_service("START", formMain.txtServiceName.Text, host, False)

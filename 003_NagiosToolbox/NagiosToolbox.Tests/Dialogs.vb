@@ -33,7 +33,7 @@ Public Class Dialogs
     Public Shared Function Choose(ByVal path As String) As Action(Of Form)
         Return Sub(dialog)
                    dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                   FindButton(dialog, If(dialog.Text = "Save", "Save", "Open")).PerformClick()
+                   dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
                End Sub
     End Function
 

@@ -145,11 +145,11 @@ Public Class RemoteHostTests
         main.chkSingleIsMember.Checked = False
         main.comboSingleHost.Text = "nagtest1"
         main.lstLog.Items.Clear()
-        Dim dialogs As New Dialogs(Dialogs.Press("OK"))
-        Using dialogs
+        Dim refused As New Dialogs(Dialogs.Press("OK"))
+        Using refused
             main.btnStopService.PerformClick()
         End Using
-        Assert.Equal(0, dialogs.Left)
+        Assert.Equal(0, refused.Left)
         Assert.False(Logged("operate_service"))
         main.chkSingleIsMember.Checked = True
         main.btnStopService.PerformClick()
