@@ -180,7 +180,7 @@ Public Class OperationsTests
         Click(main.btnBrowseForPSCP, Dialogs.Choose(chosen))
         Assert.Equal(chosen, main.txtPSCPLocation.Text)
         main.tabSettingsSub.SelectedTab = main.TabSettingsApplication
-        Click(main.btnBrowseDirectory, Dialogs.FirstFolder())
+        Click(main.btnBrowseDirectory, Dialogs.Folder("Desktop"))
         Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), main.txtLocalNagiosDir.Text)
     End Sub
 End Class

@@ -37,11 +37,12 @@ Public Class Dialogs
                End Sub
     End Function
 
-    ''' <summary>Selects the first folder of a folder dialog and presses OK.</summary>
-    Public Shared Function FirstFolder() As Action(Of Form)
+    ''' <summary>Selects the folder shown under this name, at the top or one level down, and presses OK.</summary>
+    Public Shared Function Folder(ByVal name As String) As Action(Of Form)
         Return Sub(dialog)
                    Dim tree As TreeView = dialog.Controls.OfType(Of TreeView)().First()
-                   tree.SelectedNode = tree.Nodes(0)
+                   Dim nodes As IEnumerable(Of TreeNode) = tree.Nodes.Cast(Of TreeNode)()
+                   tree.SelectedNode = nodes.Concat(nodes.SelectMany(Function(node) node.Nodes.Cast(Of TreeNode)())).First(Function(node) node.Text = name)
                    FindButton(dialog, "OK").PerformClick()
                End Sub
     End Function

@@ -7,9 +7,23 @@
 Module Window
     Public Function Main() As formMain
         Dim form As formMain = Nagios_Toolbox.My.MyProject.Forms.formMain
-        If Not form.Visible Then form.Show()
+        If Not form.Visible Then
+            form.Show()
+            OpenTabs(form.tabstripMain)
+        End If
         Return form
     End Function
+
+    ''' <summary>Opens every tab once, as a user looking round the window does.</summary>
+    Private Sub OpenTabs(ByVal tabs As TabControl)
+        For Each page As TabPage In tabs.TabPages
+            tabs.SelectedTab = page
+            For Each inner As TabControl In page.Controls.OfType(Of TabControl)()
+                OpenTabs(inner)
+            Next
+        Next
+        tabs.SelectedIndex = 0
+    End Sub
 
     ''' <summary>The main form with no servers, an empty log, no log file and no notifications.</summary>
     Public Function Fresh() As formMain

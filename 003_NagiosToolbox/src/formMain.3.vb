@@ -38,6 +38,9 @@ Partial Public Class formMain
 
     Private Sub radioUpdateSingleHost_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radioUpdateSingleHost.CheckedChanged
 
+        comboSingleHost.Enabled = radioUpdateSingleHost.Checked
+
+        btnSingleStatus.Enabled = radioUpdateSingleHost.Checked
     End Sub
 
     Private Sub btnLogFile(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -80,9 +83,9 @@ Partial Public Class formMain
     Private Sub tsInsertAdmin_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsInsertAdminUse.Click
         'insert admin into currently used row
         If Not DataGridViewServers.RowCount = 0 Then
-            DataGridViewServers.CurrentRow.Cells(2).Value = txtUsername.Text.ToString
-            DataGridViewServers.CurrentRow.Cells(3).Value = txtDomain.Text.ToString
-            DataGridViewServers.CurrentRow.Cells(4).Value = txtPassword.Text.ToString
+            DataGridViewServers.CurrentRow.Cells(3).Value = txtUsername.Text.ToString
+            DataGridViewServers.CurrentRow.Cells(4).Value = txtDomain.Text.ToString
+            DataGridViewServers.CurrentRow.Cells(5).Value = txtPassword.Text.ToString
         End If
 
     End Sub
