@@ -7,10 +7,8 @@ Imports Xunit
 ''' the code's error message, which the dialogs answer.
 ''' </summary>
 Public Class OperationsTests
-    Implements IDisposable
+    Inherits WindowTest
 
-    Private ReadOnly main As formMain = Window.Fresh()
-    Private ReadOnly local As String = Path.Combine(Path.GetTempPath(), "nagios-local-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly hosts() As String = {"localhost", Net.Dns.GetHostName()}
 
     Public Sub New()
@@ -37,8 +35,8 @@ Public Class OperationsTests
         main.tabstripMain.SelectedTab = main.tabUpdate
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(local, True)
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         For Each host As String In hosts
             If Directory.Exists("/" & host) Then Directory.Delete("/" & host, True)
         Next

@@ -3,17 +3,12 @@ Imports Xunit
 
 ''' <summary>The Servers tab: rows, the server list file and the grid's context menu.</summary>
 Public Class ServerListTests
-    Implements IDisposable
+    Inherits WindowTest
 
-    Private ReadOnly main As formMain = Window.Fresh()
-    Private ReadOnly listFile As String = Path.Combine(Path.GetTempPath(), "servers-" & Guid.NewGuid().ToString("N") & ".txt")
+    Private ReadOnly listFile As String = local & "/servers.txt"
 
     Public Sub New()
         main.tabstripMain.SelectedTab = main.tabServers
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        File.Delete(listFile)
     End Sub
 
     <Fact>

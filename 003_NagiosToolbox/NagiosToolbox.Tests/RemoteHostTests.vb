@@ -6,10 +6,8 @@ Imports Xunit
 ''' drive mappings come from the stand-in in stubs/.
 ''' </summary>
 Public Class RemoteHostTests
-    Implements IDisposable
+    Inherits WindowTest
 
-    Private ReadOnly main As formMain = Window.Fresh()
-    Private ReadOnly local As String = Path.Combine(Path.GetTempPath(), "nagios-local-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly user As String = Environment.UserName
 
     Public Sub New()
@@ -41,8 +39,8 @@ Public Class RemoteHostTests
         main.tabstripMain.SelectedTab = main.tabUpdate
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(local, True)
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Directory.Delete("/nagtest1", True)
         Directory.Delete("/nagtest2", True)
     End Sub

@@ -39,3 +39,19 @@ Module Window
         Return Main().lstLog.Items.Cast(Of Object)().Any(Function(entry) entry.ToString().Contains(text))
     End Function
 End Module
+
+''' <summary>A test on the fresh main form with a temporary folder of its own, removed afterwards.</summary>
+Public MustInherit Class WindowTest
+    Implements IDisposable
+
+    Protected ReadOnly main As formMain = Window.Fresh()
+    Protected ReadOnly local As String = IO.Path.Combine(IO.Path.GetTempPath(), "nagios-local-" & Guid.NewGuid().ToString("N"))
+
+    Protected Sub New()
+        IO.Directory.CreateDirectory(local)
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        IO.Directory.Delete(local, True)
+    End Sub
+End Class

@@ -7,10 +7,8 @@ Imports Xunit
 ''' cp and tar.
 ''' </summary>
 Public Class WindowJobsTests
-    Implements IDisposable
+    Inherits WindowTest
 
-    Private ReadOnly main As formMain = Window.Fresh()
-    Private ReadOnly local As String = Path.Combine(Path.GetTempPath(), "nagios-local-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         Directory.CreateDirectory(local & "/server")
@@ -18,8 +16,8 @@ Public Class WindowJobsTests
         main.txtLocalNagiosDir.Text = local
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(local, True)
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         For Each archive As String In Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(local) & "*.zip")
             File.Delete(archive)
         Next
