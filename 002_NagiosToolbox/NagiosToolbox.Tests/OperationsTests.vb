@@ -161,6 +161,13 @@ Public Class OperationsTests
         Dim written As Integer = File.ReadAllLines(logfile).Length
         Click(main.btnPerformUpdate)
         Assert.Equal(written, File.ReadAllLines(logfile).Length)
+        main.txtLocalLogfile.Text = local & "/no-such-folder/toolbox.log"
+        main.chkWriteLogfile.Checked = True
+        main.lstLog.Items.Clear()
+        Click(main.btnPerformUpdate)
+        main.chkWriteLogfile.Checked = False
+        Assert.True(Logged("Write to logfile failed!"))
+        Assert.True(Logged("Update operation ended"))
         Assert.NotEqual(0, main.lstLog.Items.Count)
         main.tabstripMain.SelectedTab = main.tabLog
         main.btnClearLogfile.PerformClick()

@@ -51,6 +51,22 @@ Public Class ServerListTests
     End Sub
 
     <Fact>
+    Public Sub AnAddedRowWithOnlyANameIsSavedAndReadBackTicksAsBooleans()
+        main.btnAddServer.PerformClick()
+        main.DataGridViewServers.Rows(0).Cells(1).Value = "srv1"
+        Using New Dialogs(Dialogs.Choose(listFile))
+            main.btnWriteListfile.PerformClick()
+        End Using
+        Assert.Equal({"False,srv1,,,"}, File.ReadAllLines(listFile))
+        File.AppendAllText(listFile, "True,srv2,,," & vbNewLine)
+        Using New Dialogs(Dialogs.Press("Yes"), Dialogs.Choose(listFile))
+            main.btnOpenServerList.PerformClick()
+        End Using
+        Assert.Equal(New Object() {False, True}, main.DataGridViewServers.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray())
+        Assert.Equal("srv1", main.DataGridViewServers.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyGridIsNotSavedAndAMissingFileIsReported()
         Dim refused As New Dialogs(Dialogs.Press("OK"))
         Using refused

@@ -163,8 +163,8 @@ Public Class formMain
     End Sub
 
     Private Sub btnAddServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddServer.Click
-        ' Add a new row
-        DataGridViewServers.Rows.Add()
+        ' Add a new row with empty values
+        DataGridViewServers.Rows.Add(False, "", "", "", "")
     End Sub
 
     ''' <summary>

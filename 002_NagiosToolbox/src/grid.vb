@@ -27,7 +27,7 @@ Public Class Grid
                 objReader = New IO.StreamReader(fn)
                 Do While objReader.Peek() <> -1
                     s = objReader.ReadLine.Split(CChar(","))
-                    dgv.Rows.Add(s(0), s(1), s(2), s(3), s(4))
+                    dgv.Rows.Add(CBool(s(0)), s(1), s(2), s(3), s(4))
                 Loop
                 objReader.Close()
             Else
