@@ -16,6 +16,8 @@ Public Class RemoteHostTests
         File.WriteAllText(local & "/nsc.ini", "config")
         File.WriteAllText(local & "/plugins/check_disk.cmd", "plugin")
         File.WriteAllText(local & "/bin/agent.exe", "binary")
+        Directory.CreateDirectory(local & "/scripts/lib")
+        File.WriteAllText(local & "/scripts/lib/helper.txt", "helper")
         For Each host As String In {"nagtest1", "nagtest2"}
             Directory.CreateDirectory("/" & host & "/c$/agent/plugins")
             Directory.CreateDirectory("/" & host & "/c$/agent/bin")
@@ -61,12 +63,15 @@ Public Class RemoteHostTests
     End Sub
 
     <Fact>
-    Public Sub UpdateAllCopiesTheWholeTreeAndStopsAndStartsTheService()
-        main.DataGridViewServers.Rows(1).Cells(0).Value = False
+    Public Sub UpdateAllCopiesTheWholeTreeToMembersAndOthersAndStopsAndStartsTheService()
         main.radioUpdateAll.Checked = True
         main.btnPerformUpdate.PerformClick()
-        Assert.Equal("plugin", File.ReadAllText(OnHost("nagtest1", "plugins/check_disk.cmd")))
-        Assert.Equal("binary", File.ReadAllText(OnHost("nagtest1", "bin/agent.exe")))
+        For Each host As String In {"nagtest1", "nagtest2"}
+            Assert.Equal("plugin", File.ReadAllText(OnHost(host, "plugins/check_disk.cmd")))
+            Assert.Equal("binary", File.ReadAllText(OnHost(host, "bin/agent.exe")))
+            Assert.Equal("helper", File.ReadAllText(OnHost(host, "scripts/lib/helper.txt")))
+        Next
+        Assert.Empty(Directory.GetFileSystemEntries(Environment.CurrentDirectory, "A:*"))
         Assert.True(Logged("operate_service (STOP) failed! "))
         Assert.True(Logged("operate_service (START) failed! "))
     End Sub
@@ -133,6 +138,20 @@ Public Class RemoteHostTests
         main.btnStatusAll.PerformClick()
         Assert.Equal("Error", main.DataGridViewServers.Rows(0).Cells(7).Value)
         Assert.Equal("", main.DataGridViewServers.Rows(1).Cells(7).Value)
+    End Sub
+
+    <Fact>
+    Public Sub TheProgramRunsUnderItsOwnAccountAgainAfterEachRow()
+        Dim own As String = Security.Principal.WindowsIdentity.GetCurrent().Name
+        main.DataGridViewServers.Rows(0).Cells(3).Value = "nobody"
+        main.DataGridViewServers.Rows(1).Cells(0).Value = False
+        main.tabstripMain.SelectedTab = main.tabServers
+        main.btnStatusAll.PerformClick()
+        Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
+        main.tabstripMain.SelectedTab = main.tabUpdate
+        main.radioUpdateConfig.Checked = True
+        main.btnPerformUpdate.PerformClick()
+        Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
     End Sub
 
     <Fact>

@@ -58,8 +58,8 @@ Public Class ServersTabTests
         Using New Dialogs(Dialogs.Choose(listFile))
             main.btnOpenServerList.PerformClick()
         End Using
-        Assert.Equal(New Object() {"TRUE", "srv1", "FALSE", "!!corrected!!", "!!corrected!!", "!!corrected!!"}, Row(0))
-        Assert.Equal(New Object() {"FALSE", "!! EMPTY !!", "FALSE", "admin", "DOMAIN", "pw"}, Row(1))
+        Assert.Equal(New Object() {True, "srv1", False, "!!corrected!!", "!!corrected!!", "!!corrected!!"}, Row(0))
+        Assert.Equal(New Object() {False, "!! EMPTY !!", False, "admin", "DOMAIN", "pw"}, Row(1))
         Assert.True(Logged("Row 1 - correct number of entries from 2 to 6 items."))
         Assert.True(Logged("Row 2 - auto correct use entry."))
         Assert.True(Logged("Row 2 - auto correct member entry"))
@@ -94,6 +94,29 @@ Public Class ServersTabTests
         Assert.Equal(New Object() {True, True}, Column(2))
         main.tsClearAllmember.PerformClick()
         Assert.Equal(New Object() {False, False}, Column(2))
+    End Sub
+
+    ''' <summary>A right mouse button pressed and released over the cell, as the window system sends it.</summary>
+    Private Sub RightClick(ByVal column As Integer, ByVal row As Integer)
+        Dim cell As Drawing.Rectangle = main.DataGridViewServers.GetCellDisplayRectangle(column, row, False)
+        Dim at As New IntPtr(cell.X + cell.Width \ 2 + (cell.Y + cell.Height \ 2) * &H10000)
+        For Each button As Integer In {&H204, &H205}
+            Dim sent As Message = Message.Create(main.DataGridViewServers.Handle, button, New IntPtr(2), at)
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.DataGridViewServers, New Object() {sent})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnAUseOrMemberCellOpensThatColumnsMenu()
+        main.DataGridViewServers.Rows.Add(True, "srv1", False, "", "", "", "", "")
+        RightClick(0, 0)
+        Assert.True(main.ContextMenuGridUse.Visible)
+        main.ContextMenuGridUse.Close()
+        RightClick(2, 0)
+        Assert.True(main.ContextMenuGridMember.Visible)
+        main.ContextMenuGridMember.Close()
+        RightClick(1, 0)
+        Assert.False(main.ContextMenuGridUse.Visible Or main.ContextMenuGridMember.Visible)
     End Sub
 
     <Fact>

@@ -432,6 +432,13 @@ Partial Public Class formMain
     'There are routines for the context menu (tsToggleAllMember_Click(), ...)
     'These subroutines are very simple and can be distinguished by their eventparameters
 
+    Private Sub DataGridViewServers_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridViewServers.CellMouseClick
+        'Opens the context menu of the clicked column (Use, Member) at the mouse on a right click
+        If e.Button = MouseButtons.Right AndAlso e.ColumnIndex >= 0 AndAlso DataGridViewServers.Columns(e.ColumnIndex).ContextMenuStrip IsNot Nothing Then
+            DataGridViewServers.Columns(e.ColumnIndex).ContextMenuStrip.Show(MousePosition)
+        End If
+    End Sub
+
 #Region "Context menu service host column"
     ''' <summary>
     ''' Index 2 must stay the member checkbox column. btnAddServer_Click seeds that position with

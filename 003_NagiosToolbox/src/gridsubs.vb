@@ -45,7 +45,7 @@ Module gridsubs
                     End If
                     ' Only columns 0 to 5 come from the file. Columns 6 and 7, the IP and the
                     ' status, start empty.
-                    dgv.Rows.Add(row(0), row(1), row(2), row(3), row(4), row(5))
+                    dgv.Rows.Add(CBool(row(0)), row(1), CBool(row(2)), row(3), row(4), row(5))
                 End While
                 sreader.Close()
                 writeLog("Grid read finished : OK " & tmprow.ToString & " / Failed " & errcount.ToString, False)
@@ -138,6 +138,7 @@ Module gridsubs
                                 writeLog("None of the given credentials (server list and setting) did not match!", False)
                             End If
                         End If
+                        If nuc.activated Then nuc.deactivate()
                     End If
                 Next
             End If

@@ -68,7 +68,7 @@ Module update
                                 If runas.activated = True Then
                                     'Perform the update operations 
                                     update_operation(operation, host, "")
-
+                                    runas.deactivate()
                                 End If
 
                             Else  ' Non domain member 
@@ -200,8 +200,10 @@ Module update
 
         Else  'custom driveletter used for non member servers
             ' Drops the share part that do_update mapped. For example, "\c$\agent" becomes
-            ' "\agent", so the target is "X:\agent".
+            ' "\agent", so the target is "X:\agent" ("X:/agent" on Mono, whose directory calls
+            ' take a backslash literally).
             remotepath = Microsoft.VisualBasic.Right(remotepath, Microsoft.VisualBasic.Len(remotepath) - 3)
+            remotepath = remotepath.Replace("\", IO.Path.DirectorySeparatorChar)
             hosttarget = non_member_driveletter & ":"
 
         End If
