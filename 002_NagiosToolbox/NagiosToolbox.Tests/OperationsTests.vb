@@ -3,13 +3,11 @@ Imports Xunit
 
 ''' <summary>
 ''' The Update tab's jobs on the hosts of the Servers tab. A host's C$ share is the folder
-''' /host/c$ (MONO_IOMAP=all); logons come from the stand-in in stubs/. Service control ends in
-''' the code's error message, which the dialogs answer.
+''' /host/c$ (MONO_IOMAP=all); logons and the hosts' services come from the stand-ins in stubs/:
+''' each host's service runs at the start of a test.
 ''' </summary>
 Public Class OperationsTests
     Inherits WindowTest
-
-    Private ReadOnly hosts() As String = {"localhost", Net.Dns.GetHostName()}
 
     Public Sub New()
         Directory.CreateDirectory(local & "/plugins")
@@ -19,6 +17,8 @@ Public Class OperationsTests
         File.WriteAllText(local & "/plugins/check_disk.cmd", "plugin")
         For Each host As String In hosts
             main.DataGridViewServers.Rows.Add(True, host, Environment.UserName, "WORKGROUP", "secret")
+            Directory.CreateDirectory("/" & host & "/services")
+            File.WriteAllText(ServiceOn(host), "Running")
         Next
         main.DataGridViewServers.Rows.Add(False, "unused", Environment.UserName, "WORKGROUP", "secret")
         main.txtLocalNagiosDir.Text = local
@@ -86,13 +86,24 @@ Public Class OperationsTests
 
     <Fact>
     Public Sub ServiceOperationsReachEveryTickedHostOrTheSingleHost()
-        Click(main.btnStartService)
         Click(main.btnStopNRPE)
-        Assert.Equal(2, Entries("Operation START_SERVICE"))
-        Assert.Equal(2, Entries("Operation STOP_SERVICE"))
+        Assert.Equal({"Stopped", "Stopped"}, Services())
+        Click(main.btnStartService)
+        Assert.Equal({"Running", "Running"}, Services())
         main.radioUpdateSingleHost.Checked = True
-        Click(main.btnSingleStatus)
-        Assert.Equal(1, Entries("Operation STATUS_SERVICE"))
+        Click(main.btnStopNRPE, Dialogs.Press("OK"))
+        Assert.Equal({"Stopped", "Running"}, Services())
+        Click(main.btnSingleStatus, Dialogs.Press("OK"))
+        Assert.True(Logged("STATUS: NSClientpp on localhost"))
+        Assert.Equal(0, Entries("_SERVICE"))
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownServiceEndsInTheErrorMessage()
+        main.txtServiceName.Text = "NoSuchService"
+        Click(main.btnStartService, Dialogs.Press("OK"), Dialogs.Press("OK"))
+        Assert.Equal(2, Entries("Operation START_SERVICE"))
+        Assert.Equal({"Running", "Running"}, Services())
     End Sub
 
     <Fact>
@@ -101,8 +112,9 @@ Public Class OperationsTests
         Click(main.btnClearLogfiles)
         Assert.False(File.Exists(LogOf(hosts(0))))
         Assert.False(File.Exists(LogOf(hosts(1))))
-        Assert.Equal(2, Entries("Operation STOP_SERVICE"))
-        Assert.Equal(2, Entries("Operation START_SERVICE"))
+        Assert.Equal(2, Entries("STOP: NSClientpp"))
+        Assert.Equal(2, Entries("START: NSClientpp"))
+        Assert.Equal({"Running", "Running"}, Services())
     End Sub
 
     <Fact>
@@ -133,8 +145,10 @@ Public Class OperationsTests
         Click(main.btnPerformUpdate)
         Assert.Equal("binary", File.ReadAllText(OnHost("localhost", "bin/agent.exe")))
         Assert.Equal("plugin", File.ReadAllText(OnHost("localhost", "plugins/check_disk.cmd")))
-        Assert.Equal(1, Entries("Operation STOP_SERVICE"))
-        Assert.Equal(1, Entries("Operation START_SERVICE"))
+        Assert.Equal(1, Entries("STOP: NSClientpp on localhost"))
+        Assert.Equal(1, Entries("START: NSClientpp on localhost"))
+        Assert.Equal(0, Entries("_SERVICE"))
+        Assert.Equal({"Running", "Running"}, Services())
         Assert.False(File.Exists(OnHost(hosts(1), "bin/agent.exe")))
     End Sub
 
@@ -148,6 +162,8 @@ Public Class OperationsTests
         main.radioUpdateService.Checked = True
         Click(main.btnPerformUpdate)
         Assert.Equal("binary", File.ReadAllText(OnHost("localhost", "bin/agent.exe")))
+        Assert.Equal(1, Entries("START: NSClientpp on localhost"))
+        Assert.Equal({"Running", "Running"}, Services())
     End Sub
 
     <Fact>

@@ -38,6 +38,18 @@ Module Window
     Public Function Logged(ByVal text As String) As Boolean
         Return Main().lstLog.Items.Cast(Of Object)().Any(Function(entry) entry.ToString().Contains(text))
     End Function
+
+    ''' <summary>The remote hosts of the tests: the service code looks each name up, so both resolve.</summary>
+    Public ReadOnly hosts() As String = {"localhost", Net.Dns.GetHostName()}
+
+    ''' <summary>The file of the stand-in in stubs/ that holds the host's service status.</summary>
+    Public Function ServiceOn(ByVal host As String) As String
+        Return "/" & host & "/services/NSClientpp"
+    End Function
+
+    Public Function Services() As String()
+        Return hosts.Select(Function(host) IO.File.ReadAllText(ServiceOn(host))).ToArray()
+    End Function
 End Module
 
 ''' <summary>A test on the fresh main form with a temporary folder of its own, removed afterwards.</summary>

@@ -36,15 +36,18 @@ Public Class WindowJobsTests
     Public Sub SingleHostModeListsTheTickedServersAndShowsTheStatus()
         main.DataGridViewServers.Rows.Add(True, "srv2", True, "", "", "", "", "")
         main.DataGridViewServers.Rows.Add(False, "srv3", True, "", "", "", "", "")
-        main.DataGridViewServers.Rows.Add(True, "srv1", True, "", "", "", "", "")
+        main.DataGridViewServers.Rows.Add(True, "localhost", True, "", "", "", "", "")
         main.tabstripMain.SelectedTab = main.tabUpdate
         main.radioUpdateSingleHost.Checked = True
         Assert.True(main.comboSingleHost.Enabled)
         Assert.True(main.btnSingleStatus.Enabled)
         main.comboSingleHost.Focus()
-        Assert.Equal({"srv1", "srv2"}, main.comboSingleHost.Items.Cast(Of String)().ToArray())
+        Assert.Equal({"localhost", "srv2"}, main.comboSingleHost.Items.Cast(Of String)().ToArray())
 
-        main.comboSingleHost.Text = "srv1"
+        Directory.CreateDirectory("/localhost/services")
+        File.WriteAllText(ServiceOn("localhost"), "Running")
+        main.txtServiceName.Text = "NSClientpp"
+        main.comboSingleHost.Text = "localhost"
         main.txtUsername.Text = Environment.UserName
         main.txtDomain.Text = "WORKGROUP"
         main.txtPassword.Text = "secret"
@@ -53,7 +56,8 @@ Public Class WindowJobsTests
             main.btnSingleStatus.PerformClick()
         End Using
         Assert.Equal(0, shown.Left)
-        Assert.True(Logged("operate_service (STATUS) failed!"))
+        Directory.Delete("/localhost", True)
+        Assert.True(Logged("STATUS: NSClientpp on localhost"))
         main.radioUpdateMultipleHosts.Checked = True
         Assert.False(main.comboSingleHost.Enabled)
         Assert.False(main.btnSingleStatus.Enabled)
