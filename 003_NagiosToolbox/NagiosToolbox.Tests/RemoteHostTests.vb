@@ -11,6 +11,7 @@ Public Class RemoteHostTests
     Inherits WindowTest
 
     Private ReadOnly user As String = Environment.UserName
+
     Public Sub New()
         Directory.CreateDirectory(local & "/plugins")
         Directory.CreateDirectory(local & "/bin")
