@@ -96,12 +96,12 @@ Public Class ServersTabTests
         Assert.Equal(New Object() {False, False}, Column(2))
     End Sub
 
-    ''' <summary>A right mouse button pressed and released over the cell, as the window system sends it.</summary>
-    Private Sub RightClick(ByVal column As Integer, ByVal row As Integer)
+    ''' <summary>A mouse button pressed and released over the cell, as the window system sends it: &H204 for the right button, &H201 for the left one.</summary>
+    Private Sub ClickCell(ByVal column As Integer, ByVal row As Integer, Optional ByVal press As Integer = &H204)
         Dim cell As Drawing.Rectangle = main.DataGridViewServers.GetCellDisplayRectangle(column, row, False)
         Dim at As New IntPtr(cell.X + cell.Width \ 2 + (cell.Y + cell.Height \ 2) * &H10000)
-        For Each button As Integer In {&H204, &H205}
-            Dim sent As Message = Message.Create(main.DataGridViewServers.Handle, button, New IntPtr(2), at)
+        For Each button As Integer In {press, press + 1}
+            Dim sent As Message = Message.Create(main.DataGridViewServers.Handle, button, New IntPtr(If(press = &H204, 2, 1)), at)
             GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.DataGridViewServers, New Object() {sent})
         Next
     End Sub
@@ -109,14 +109,32 @@ Public Class ServersTabTests
     <Fact>
     Public Sub RightClickOnAUseOrMemberCellOpensThatColumnsMenu()
         main.DataGridViewServers.Rows.Add(True, "srv1", False, "", "", "", "", "")
-        RightClick(0, 0)
+        ClickCell(0, 0)
         Assert.True(main.ContextMenuGridUse.Visible)
         main.ContextMenuGridUse.Close()
-        RightClick(2, 0)
+        ClickCell(2, 0)
         Assert.True(main.ContextMenuGridMember.Visible)
         main.ContextMenuGridMember.Close()
-        RightClick(1, 0)
+        ClickCell(1, 0)
         Assert.False(main.ContextMenuGridUse.Visible Or main.ContextMenuGridMember.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ARightClickLeavesTheClickedTickToTheMenu()
+        main.DataGridViewServers.Rows.Add(True, "srv1", True, "", "", "", "", "")
+        main.DataGridViewServers.Rows.Add(False, "srv2", False, "", "", "", "", "")
+        ClickCell(0, 0)
+        main.tsSetAllUse.PerformClick()
+        main.ContextMenuGridUse.Close()
+        ClickCell(2, 0)
+        main.ContextMenuGridMember.Close()
+        main.DataGridViewServers.CurrentCell = main.DataGridViewServers.Rows(1).Cells(1)
+        Assert.Equal(New Object() {True, True}, Column(0))
+        Assert.Equal(New Object() {True, False}, Column(2))
+        ' A left click afterwards unticks the box that was ticked before the right click
+        ClickCell(2, 0, &H201)
+        main.DataGridViewServers.CurrentCell = main.DataGridViewServers.Rows(1).Cells(1)
+        Assert.Equal(New Object() {False, False}, Column(2))
     End Sub
 
     <Fact>

@@ -432,9 +432,11 @@ Partial Public Class formMain
     'There are routines for the context menu (tsToggleAllMember_Click(), ...)
     'These subroutines are very simple and can be distinguished by their eventparameters
 
-    Private Sub DataGridViewServers_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridViewServers.CellMouseClick
-        'Opens the context menu of the clicked column (Use, Member) at the mouse on a right click
+    Private Sub DataGridViewServers_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridViewServers.CellMouseUp
+        'Opens the context menu of the clicked column (Use, Member) at the mouse on a right click; the click leaves the check box as it was
         If e.Button = MouseButtons.Right AndAlso e.ColumnIndex >= 0 AndAlso DataGridViewServers.Columns(e.ColumnIndex).ContextMenuStrip IsNot Nothing Then
+            DataGridViewServers.CancelEdit()
+            If e.RowIndex >= 0 Then CType(DataGridViewServers(e.ColumnIndex, e.RowIndex), IDataGridViewEditingCell).EditingCellValueChanged = False
             DataGridViewServers.Columns(e.ColumnIndex).ContextMenuStrip.Show(MousePosition)
         End If
     End Sub
