@@ -107,28 +107,18 @@ Public Class ServersTabTests
     End Sub
 
     <Fact>
-    Public Sub RightClickOnAUseOrMemberCellOpensThatColumnsMenu()
-        main.DataGridViewServers.Rows.Add(True, "srv1", False, "", "", "", "", "")
+    Public Sub RightClickOnAUseOrMemberCellOpensThatColumnsMenuAndLeavesTheTickToIt()
+        main.DataGridViewServers.Rows.Add(True, "srv1", True, "", "", "", "", "")
+        main.DataGridViewServers.Rows.Add(False, "srv2", False, "", "", "", "", "")
         ClickCell(0, 0)
         Assert.True(main.ContextMenuGridUse.Visible)
+        main.tsSetAllUse.PerformClick()
         main.ContextMenuGridUse.Close()
         ClickCell(2, 0)
         Assert.True(main.ContextMenuGridMember.Visible)
         main.ContextMenuGridMember.Close()
-        ClickCell(1, 0)
+        ClickCell(1, 1)
         Assert.False(main.ContextMenuGridUse.Visible Or main.ContextMenuGridMember.Visible)
-    End Sub
-
-    <Fact>
-    Public Sub ARightClickLeavesTheClickedTickToTheMenu()
-        main.DataGridViewServers.Rows.Add(True, "srv1", True, "", "", "", "", "")
-        main.DataGridViewServers.Rows.Add(False, "srv2", False, "", "", "", "", "")
-        ClickCell(0, 0)
-        main.tsSetAllUse.PerformClick()
-        main.ContextMenuGridUse.Close()
-        ClickCell(2, 0)
-        main.ContextMenuGridMember.Close()
-        main.DataGridViewServers.CurrentCell = main.DataGridViewServers.Rows(1).Cells(1)
         Assert.Equal(New Object() {True, True}, Column(0))
         Assert.Equal(New Object() {True, False}, Column(2))
         ' A left click afterwards unticks the box that was ticked before the right click
