@@ -18,7 +18,7 @@ Public Class Nagios3MultilineTests
 
     <Fact>
     Public Sub OlderModeJoinsLinesWithBreaksAndKeepsMarkup()
-        Assert.Equal("<b>OK</b> - 2 disks<br>C: 40% used|<br> c=40% d=70%", Compose(False).ResultString)
+        Assert.Equal("<b>OK</b> - 2 disks<br>C: 40% used| c=40% d=70%", Compose(False).ResultString)
     End Sub
 
     <Fact>

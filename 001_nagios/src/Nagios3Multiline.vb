@@ -82,7 +82,7 @@ Public Class Nagios3Multiline
     Public ReadOnly Property Perfdata() As String
         Get
             Dim Dummy As String
-            Dummy = Me.Line1PerfData & vbLf & Me.PerfDataText.ToString
+            Dummy = If(Me.Line1PerfData = "", "", Me.Line1PerfData & vbLf) & Me.PerfDataText.ToString
             If Dummy.EndsWith(vbLf) Then
                 'Remove last LF
                 Dummy = Dummy.Remove(Dummy.LastIndexOf(vbLf), 1)
