@@ -13,6 +13,7 @@ Public Enum ServiceControllerStatus
 End Enum
 
 Public Class ServiceController
+    Inherits ComponentModel.Component
 
     Public Property MachineName As String = "."
     Public Property ServiceName As String = ""
@@ -35,9 +36,11 @@ Public Class ServiceController
         Change(ServiceControllerStatus.Stopped)
     End Sub
 
-    ''' <summary>Returns once the service has the status; with no timeout, as the framework's.</summary>
-    Public Sub WaitForStatus(ByVal desiredStatus As ServiceControllerStatus)
+    ''' <summary>Returns once the service has the status; past the timeout it throws, as the framework does.</summary>
+    Public Sub WaitForStatus(ByVal desiredStatus As ServiceControllerStatus, ByVal timeout As TimeSpan)
+        Dim waited As Stopwatch = Stopwatch.StartNew()
         Do Until Status = desiredStatus
+            If waited.Elapsed > timeout Then Throw New TimeoutException("Time out has expired and the operation has not been completed.")
             Threading.Thread.Sleep(250)
         Loop
     End Sub

@@ -16,10 +16,10 @@ Module serviceoperations
 				Select Case UCase(operation)
 					Case "START"
 						svCntrl.Start()
-						svCntrl.WaitForStatus(ServiceControllerStatus.Running)
+						svCntrl.WaitForStatus(ServiceControllerStatus.Running, New TimeSpan(0, 0, 30))
 					Case "STOP"
 						svCntrl.Stop()
-						svCntrl.WaitForStatus(ServiceControllerStatus.Stopped)
+						svCntrl.WaitForStatus(ServiceControllerStatus.Stopped, New TimeSpan(0, 0, 30))
 					Case "STATUS"
 						MsgBox(CType(svCntrl.Status, ServiceControllerStatus).ToString)
 				End Select
@@ -35,6 +35,7 @@ Module serviceoperations
 						 "Service    : " & svCntrl.ServiceName & vbNewLine & _
 						 "Error        : " & ex.Message.ToString)
 			End Try
+		svCntrl.Dispose()
 
 		formMain.Cursor = Cursors.Default
 	End Sub

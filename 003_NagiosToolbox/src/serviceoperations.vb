@@ -21,13 +21,12 @@ Module serviceoperations
             Select Case UCase(operation)
                 Case "START"
                     sc.Start()
-                    ' There is no timeout here, so this blocks until the service reaches the
-                    ' state.
-                    sc.WaitForStatus(ServiceControllerStatus.Running)
+                    ' A service that has not reached the state after 30 seconds ends in the catch.
+                    sc.WaitForStatus(ServiceControllerStatus.Running, New TimeSpan(0, 0, 30))
                     ret = sc.Status.ToString
                 Case "STOP"
                     sc.Stop()
-                    sc.WaitForStatus(ServiceControllerStatus.Stopped)
+                    sc.WaitForStatus(ServiceControllerStatus.Stopped, New TimeSpan(0, 0, 30))
                     ret = sc.Status.ToString
                 Case "STATUS"
                     ret = sc.Status.ToString
@@ -42,6 +41,7 @@ Module serviceoperations
         Catch ex As Exception
             writeLog("operate_service (" & operation & ") failed! Host : " & sc.MachineName & " Service    : " & sc.ServiceName & " Error        : " & ex.Message.ToString, True)
         End Try
+        sc.Dispose()
         Return ret
     End Function
 
