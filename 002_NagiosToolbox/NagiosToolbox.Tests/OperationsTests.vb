@@ -77,8 +77,9 @@ Public Class OperationsTests
         main.radioUpdateSingleHost.Checked = True
         Assert.True(main.comboSingleHost.Enabled)
         Assert.True(main.btnSingleStatus.Enabled)
+        main.DataGridViewServers.Rows.Add(True)
         main.comboSingleHost.Focus()
-        Assert.Equal(hosts.OrderBy(Function(h) h).ToArray(), main.comboSingleHost.Items.Cast(Of String)().ToArray())
+        Assert.Equal({""}.Concat(hosts.OrderBy(Function(h) h)).ToArray(), main.comboSingleHost.Items.Cast(Of String)().ToArray())
         main.radioUpdateMultipleHosts.Checked = True
         Assert.False(main.comboSingleHost.Enabled)
         Assert.False(main.btnSingleStatus.Enabled)
@@ -96,6 +97,18 @@ Public Class OperationsTests
         Click(main.btnSingleStatus, Dialogs.Press("OK"))
         Assert.True(Logged("STATUS: NSClientpp on localhost"))
         Assert.Equal(0, Entries("_SERVICE"))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedLogonStopsTheJobAndAFailedJobEndsUnderTheProgramsOwnAccount()
+        Dim own As String = Security.Principal.WindowsIdentity.GetCurrent().Name
+        main.txtUsername.Text = "no-such-user"
+        Click(main.btnStopNRPE)
+        Assert.Equal({"Running", "Running"}, Services())
+        main.txtUsername.Text = "nobody"
+        main.DataGridViewServers.Rows.Add(True)
+        Click(main.btnStopNRPE)
+        Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
     End Sub
 
     <Fact>
@@ -150,6 +163,9 @@ Public Class OperationsTests
         Assert.Equal(0, Entries("_SERVICE"))
         Assert.Equal({"Running", "Running"}, Services())
         Assert.False(File.Exists(OnHost(hosts(1), "bin/agent.exe")))
+        main.txtLocalNagiosDir.Text = local & "/missing"
+        Click(main.btnPerformUpdate, Dialogs.Press("OK"))
+        Assert.Equal({"Running", "Running"}, Services())
     End Sub
 
     <Fact>

@@ -48,17 +48,21 @@ Public Class ServerListTests
         End Using
         Assert.Equal(0, cancelled.Unexpected)
         Assert.Equal(4, main.DataGridViewServers.RowCount)
+        Using New Dialogs(Dialogs.Press("Yes"), Dialogs.Press("Cancel"))
+            main.btnOpenServerList.PerformClick()
+        End Using
+        Assert.Equal(4, main.DataGridViewServers.RowCount)
     End Sub
 
     <Fact>
     Public Sub AnAddedRowWithOnlyANameIsSavedAndReadBackTicksAsBooleans()
         main.btnAddServer.PerformClick()
         main.DataGridViewServers.Rows(0).Cells(1).Value = "srv1"
+        main.DataGridViewServers.Rows.Add(True, "srv2")
         Using New Dialogs(Dialogs.Choose(listFile))
             main.btnWriteListfile.PerformClick()
         End Using
-        Assert.Equal({"False,srv1,,,"}, File.ReadAllLines(listFile))
-        File.AppendAllText(listFile, "True,srv2,,," & vbNewLine)
+        Assert.Equal({"False,srv1,,,", "True,srv2,,,"}, File.ReadAllLines(listFile))
         Using New Dialogs(Dialogs.Press("Yes"), Dialogs.Choose(listFile))
             main.btnOpenServerList.PerformClick()
         End Using
@@ -89,6 +93,7 @@ Public Class ServerListTests
 
     <Fact>
     Public Sub ContextMenuSetsTheUseColumnAndInsertsTheAdministrator()
+        main.tsInsertAdmin.PerformClick()
         main.DataGridViewServers.Rows.Add(True, "srv1", "", "", "")
         main.DataGridViewServers.Rows.Add(False, "srv2", "", "", "")
         main.tsToggleAll.PerformClick()

@@ -49,7 +49,7 @@ Public Class NewUserContext
 
 	ReadOnly Property GetTokenHandle() As String
 		Get
-			GetTokenHandle = tokenHandle
+			GetTokenHandle = tokenHandle.ToString
 		End Get
 	End Property
 
@@ -73,15 +73,18 @@ Public Class NewUserContext
 			End If
 		Catch ex As Exception
 			MsgBox(ex.Message.ToString)
+			Throw
 		End Try
 	End Sub
 
 	Sub deactivate()
 		Try
-			impersonatedUser.Undo()
+			If Not impersonatedUser Is Nothing Then impersonatedUser.Undo()
+			impersonatedUser = Nothing
 			If Not tokenHandle = IntPtr.Zero Then
 				CloseHandle(tokenHandle)
 			End If
+			tokenHandle = IntPtr.Zero
 		Catch ex As Exception
 			MsgBox(ex.Message.ToString)
 		End Try

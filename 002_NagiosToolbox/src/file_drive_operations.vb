@@ -43,6 +43,7 @@ Module file_drive_operations
                 If System.IO.File.Exists(filename) Then
                     System.IO.File.Delete(filename)
                     writeLog("File " & filename & " deleted")
+                    Return True
                 Else
                     writeLog("File " & filename & " not found")
                 End If

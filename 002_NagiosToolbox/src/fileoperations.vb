@@ -9,6 +9,7 @@ Module fileoperations
             ' A missing file is skipped silently.
             If IO.File.Exists(filename) Then
                 IO.File.Delete(filename)
+                Return True
             End If
         End If
     End Function

@@ -203,7 +203,7 @@ Public Class formMain
                         ' Add hosts to combobox
                         If DataGridViewServers.Rows(i).Cells(0).Value Then
                             ' Cell 1 is the Server column.
-                            .Items.Add(DataGridViewServers.Rows(i).Cells(1).Value.ToString)
+                            .Items.Add(Convert.ToString(DataGridViewServers.Rows(i).Cells(1).Value))
 
                         End If
                     Next i
@@ -235,7 +235,7 @@ Public Class formMain
             ' Only when cancel NOT hit
             If query <> MsgBoxResult.Cancel Then
                 ' Show openfiledialog
-                openFile.ShowDialog()
+                If openFile.ShowDialog() <> DialogResult.OK Then Exit Try
                 ' Set selected file to textbox
                 lblListfile.Text = openFile.FileName
                 openFile = Nothing
@@ -343,9 +343,11 @@ Public Class formMain
         ' Insert Administrator data in current row of datagrid.
         ' This overwrites any information in the current row
 
-        DataGridViewServers.CurrentRow.Cells(2).Value = txtUsername.Text.ToString
-        DataGridViewServers.CurrentRow.Cells(3).Value = txtDomain.Text.ToString
-        DataGridViewServers.CurrentRow.Cells(4).Value = txtPassword.Text.ToString
+        If Not DataGridViewServers.CurrentRow Is Nothing Then
+            DataGridViewServers.CurrentRow.Cells(2).Value = txtUsername.Text.ToString
+            DataGridViewServers.CurrentRow.Cells(3).Value = txtDomain.Text.ToString
+            DataGridViewServers.CurrentRow.Cells(4).Value = txtPassword.Text.ToString
+        End If
 
     End Sub
 

@@ -27,6 +27,7 @@ Public Class Grid
                 objReader = New IO.StreamReader(fn)
                 Do While objReader.Peek() <> -1
                     s = objReader.ReadLine.Split(CChar(","))
+                    If s.Length < 5 Then Continue Do
                     dgv.Rows.Add(CBool(s(0)), s(1), s(2), s(3), s(4))
                 Loop
                 objReader.Close()
@@ -38,6 +39,8 @@ Public Class Grid
 
             MsgBox("GRID read : " & ex.Message.ToString)
             Log.writeLog("GRID read : " & ex.Message.ToString)
+        Finally
+            If Not objReader Is Nothing Then objReader.Close()
         End Try
 
     End Sub
@@ -48,17 +51,17 @@ Public Class Grid
             Dim line As String
             Dim entry As String
             MyGrid = dgv
-            Dim objWriter As New System.IO.StreamWriter(fn)
-            For j = 0 To dgv.Rows.Count - 1 'Zeilen
-                line = ""
-                For i = 0 To 4 ' zu übertragende Spalten
-                    entry = MyGrid.Rows(j).Cells(i).Value.ToString
-                    line = line & entry & ","
+            Using objWriter As New System.IO.StreamWriter(fn)
+                For j = 0 To dgv.Rows.Count - 1 'Zeilen
+                    line = ""
+                    For i = 0 To 4 ' zu übertragende Spalten
+                        entry = Convert.ToString(MyGrid.Rows(j).Cells(i).Value)
+                        line = line & entry & ","
+                    Next
+                    line = Left(line, Len(line) - 1)
+                    objWriter.WriteLine(line)
                 Next
-                line = Left(line, Len(line) - 1)
-                objWriter.WriteLine(line)
-            Next
-            objWriter.Close()
+            End Using
             MyGrid = Nothing
         Catch ex As Exception
             MsgBox("GRID write : " & ex.Message.ToString)

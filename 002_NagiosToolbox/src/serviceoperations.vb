@@ -75,10 +75,11 @@ Module serviceoperations
 			Else
 				operate_service(operation, formMain.txtServiceName.Text, formMain.comboSingleHost.Text, True)
 			End If
-			context.deactivate()
 		Catch ex As Exception
 			MsgBox("DO_SERVICE failed Error : " & ex.Message.ToString)
 			Log.writeLog("DO_SERVICE failed Error : " & ex.Message.ToString)
+		Finally
+			context.deactivate()
 		End Try
 		formMain.progress1.Visible = False
 		formMain.lblprogress1.Visible = False

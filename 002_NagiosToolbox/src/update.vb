@@ -26,6 +26,7 @@ Module update
                             context.activate()
                             formMain.lblprogress1.Text = "Working on server " & servername
                             update_operation(operation, servername)
+                            context.deactivate()
                         End If
 
                     Next
@@ -65,8 +66,11 @@ Module update
                     localSourcePath = localNagiosDir
                     remoteTargetPath = "\\" & host & "\C$" & formMain.txtPath.Text.ToString
                     operate_service("STOP", formMain.txtServiceName.Text.ToString, host, False)
-                    RecursiveCopyFiles(localSourcePath, remoteTargetPath, True, True)
-                    operate_service("START", formMain.txtServiceName.Text.ToString, host, False)
+                    Try
+                        RecursiveCopyFiles(localSourcePath, remoteTargetPath, True, True)
+                    Finally
+                        operate_service("START", formMain.txtServiceName.Text.ToString, host, False)
+                    End Try
                 Case 2
                     localSourcePath = remoteNagiosPath & formMain.txtCfgFile.Text.ToString
                     remoteTargetPath = "\\" & host & "\C$" & formMain.txtPath.Text.ToString & "\bin\" & formMain.txtCfgFile.Text.ToString
