@@ -80,6 +80,9 @@ Public Class RemoteHostTests
         Assert.True(Logged("STOP: NSClientpp on " & hosts(1)))
         Assert.False(Logged("operate_service"))
         Assert.Equal({"Running", "Running"}, Services())
+        main.txtLocalNagiosDir.Text = local & "/missing"
+        main.btnPerformUpdate.PerformClick()
+        Assert.Equal({"Running", "Running"}, Services())
     End Sub
 
     <Fact>
@@ -96,6 +99,14 @@ Public Class RemoteHostTests
         Assert.False(File.Exists(OnHost(hosts(0), "bin/agent.exe")))
         Assert.True(Logged("START: NSClientpp on " & hosts(1)))
         Assert.Equal({"Running", "Running"}, Services())
+        main.chkSingleIsMember.Checked = False
+        main.txtUsername.Text = ""
+        main.txtUserNonMember.Text = user
+        main.txtPasswordNonMember.Text = "secret"
+        main.radioUpdateConfig.Checked = True
+        main.btnPerformUpdate.PerformClick()
+        Assert.Equal("config", File.ReadAllText(OnHost(hosts(1), "nsc.ini")))
+        Assert.Empty(Directory.GetFileSystemEntries(Environment.CurrentDirectory, "A:*"))
     End Sub
 
     <Fact>
@@ -121,6 +132,13 @@ Public Class RemoteHostTests
         Assert.True(File.Exists(OnHost(hosts(1), "keep.txt")))
         Assert.Equal(2, main.lstLog.Items.Cast(Of String)().Count(Function(entry) entry.Contains("START: NSClientpp")))
         Assert.Equal({"Running", "Running"}, Services())
+        For Each host As String In hosts
+            File.WriteAllText(OnHost(host, "agent.log"), "log")
+        Next
+        main.DataGridViewServers.Rows(0).Cells(3).Value = "no-such-user"
+        main.btnClearLogfiles.PerformClick()
+        Assert.True(File.Exists(OnHost(hosts(0), "agent.log")))
+        Assert.False(File.Exists(OnHost(hosts(1), "agent.log")))
     End Sub
 
     <Fact>
@@ -164,6 +182,10 @@ Public Class RemoteHostTests
         main.tabstripMain.SelectedTab = main.tabUpdate
         main.radioUpdateConfig.Checked = True
         main.btnPerformUpdate.PerformClick()
+        Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
+        main.txtUsername.Text = "nobody"
+        main.DataGridViewServers.Rows.Add(True)
+        main.btnStopService.PerformClick()
         Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
     End Sub
 

@@ -34,22 +34,27 @@ Public Class ServersTabTests
     Public Sub ServerListIsSavedAndReadBack()
         main.DataGridViewServers.Rows.Add(True, "srv1", True, "admin", "DOMAIN", "pw1", "", "")
         main.DataGridViewServers.Rows.Add(False, "srv2", False, "local", "", "pw2", "", "")
+        main.DataGridViewServers.Rows.Add(True, "srv3", False, "local")
         Using New Dialogs(Dialogs.Choose(listFile))
             main.btnWriteListfile.PerformClick()
         End Using
-        Assert.Equal({"True,srv1,True,admin,DOMAIN,pw1", "False,srv2,False,local,,pw2"}, File.ReadAllLines(listFile))
+        Assert.Equal({"True,srv1,True,admin,DOMAIN,pw1", "False,srv2,False,local,,pw2", "True,srv3,False,local,,"}, File.ReadAllLines(listFile))
         Using New Dialogs(Dialogs.Press("Yes"), Dialogs.Choose(listFile))
             main.btnOpenServerList.PerformClick()
         End Using
-        Assert.Equal(New Object() {"srv1", "srv2"}, Column(1))
+        Assert.Equal(New Object() {"srv1", "srv2", "srv3"}, Column(1))
         Using New Dialogs(Dialogs.Press("No"), Dialogs.Choose(listFile))
             main.btnOpenServerList.PerformClick()
         End Using
-        Assert.Equal(4, main.DataGridViewServers.RowCount)
+        Assert.Equal(6, main.DataGridViewServers.RowCount)
         Using New Dialogs(Dialogs.Press("Cancel"))
             main.btnOpenServerList.PerformClick()
         End Using
-        Assert.Equal(4, main.DataGridViewServers.RowCount)
+        Assert.Equal(6, main.DataGridViewServers.RowCount)
+        Using New Dialogs(Dialogs.Press("Yes"), Dialogs.Press("Cancel"))
+            main.btnOpenServerList.PerformClick()
+        End Using
+        Assert.Equal(6, main.DataGridViewServers.RowCount)
     End Sub
 
     <Fact>

@@ -115,8 +115,12 @@ Public Class WindowJobsTests
         main.tabstripMain.SelectedTab = main.tabSettings
         main.tabSettingsSub.SelectedTab = main.TabSettingsApplication
         main.btnBackupNow.PerformClick()
-        Dim today As String = DateTime.Now.Year.ToString & DateTime.Now.Month.ToString & DateTime.Now.Day.ToString
+        Dim today As String = DateTime.Now.ToString("yyyyMMdd")
         Assert.True(Arrives(local & today & ".zip"))
+        Directory.CreateDirectory(local & "/agent files")
+        main.txtLocalNagiosDir.Text = local & "/agent files"
+        main.btnBackupNow.PerformClick()
+        Assert.True(Arrives(local & "/agent files" & today & ".zip"))
     End Sub
 
     <Fact>

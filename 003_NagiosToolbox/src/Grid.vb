@@ -36,13 +36,13 @@ Public Class Grid
                     sa = sr.ReadLine.Split(CType(",", String))
 
                     ' Only five-field lines are kept as they stand; any other line keeps just its
-                    ' second field as the key path.
+                    ' second field as the key path, and a line without one is skipped.
                     If sa.Length = 5 Then
                         ' The first column must read True or False in any case; anything else
                         ' becomes False.
                         If UCase(sa(0)) <> "TRUE" And UCase(sa(0)) <> "FALSE" Then sa(0) = "FALSE"
                         dgv.Rows.Add(sa(0), sa(1), sa(2), sa(3), sa(4))
-                    Else
+                    ElseIf sa.Length > 1 Then
                         ' if an old format use - enabled, xml key path only 
                         dgv.Rows.Add("True", sa(1), "", "", "")
                     End If
@@ -53,6 +53,8 @@ Public Class Grid
             End If
         Catch e As Exception
             writeLog("Grid read failed : " & e.Message.ToString, True)
+        Finally
+            If Not sr Is Nothing Then sr.Close()
         End Try
     End Sub
 
@@ -67,18 +69,18 @@ Public Class Grid
             ' This names the same grid, not a copy.
             gridCopy = dgv
             ' The file is overwritten, not appended.
-            Dim writeFile As New StreamWriter(fn)
-            For row As Integer = 0 To dgv.Rows.Count - 1
-                tempstr = ""
-                For cell = 0 To 4
-                    value = gridCopy.Rows(row).Cells(cell).Value.ToString
-                    tempstr = tempstr & value & ","
+            Using writeFile As New StreamWriter(fn)
+                For row As Integer = 0 To dgv.Rows.Count - 1
+                    tempstr = ""
+                    For cell = 0 To 4
+                        value = Convert.ToString(gridCopy.Rows(row).Cells(cell).Value)
+                        tempstr = tempstr & value & ","
+                    Next
+                    ' Drop the trailing comma, so True,a,b,c,d, becomes True,a,b,c,d.
+                    tempstr = Left(tempstr, Len(tempstr) - 1)
+                    writeFile.WriteLine(tempstr)
                 Next
-                ' Drop the trailing comma, so True,a,b,c,d, becomes True,a,b,c,d.
-                tempstr = Left(tempstr, Len(tempstr) - 1)
-                writeFile.WriteLine(tempstr)
-            Next
-            writeFile.Close()
+            End Using
             gridCopy = Nothing
         Catch e As Exception
             If formMain.chkNotifications.Checked Then MsgBox("Grid write failed : " & e.Message.ToString)

@@ -114,9 +114,11 @@ Public Class NewUserContext
             ' This needs a prior successful activate. Without one, impersonatedUser is Nothing and
             ' the exception is only logged.
             impersonatedUser.Undo()
+            useractive = False
 
             ' Free the tokens.
             If Not tokenHandle = IntPtr.Zero Then CloseHandle(tokenHandle)
+            tokenHandle = IntPtr.Zero
         Catch ex As Exception
             writeLog("NewUserContext.deactivate : " & ex.Message.ToString, True)
         End Try

@@ -51,6 +51,7 @@ Module file_drive_operations
                 If File.Exists(filename) Then
                     File.Delete(filename)
                     writeLog("File " & filename & " deleted", True)
+                    DeleteFile = True
                 Else
                     writeLog("File " & filename & " not found", True)
                 End If
@@ -94,6 +95,7 @@ Module file_drive_operations
                         ' For each checked row the service is stopped before the log is deleted
                         ' and started again afterwards, all under that row's credentials.
                         cred.activate()
+                        If Not cred.activated Then Continue For
                         operate_service("STOP", formMain.txtServiceName.Text, serverName, False)
 
                         ' The log file name is taken in the root directory, as for a single host.
@@ -167,7 +169,7 @@ Module file_drive_operations
 
                 ' copyFile logs its own errors, so one failing file does not stop the remaining
                 ' copies.
-                copyFile(File, destinationpath & "\" & destfilename, True)
+                copyFile(File, destinationpath & "\" & destfilename, overwrite)
             Next
         Catch myErr
             writeLog("ERROR copying all files : " & myErr.Message.ToString, True)
@@ -236,8 +238,8 @@ Module file_drive_operations
         Try
 
             ' The tool receives its parameters, then the destination, then the source. The paths
-            ' are not quoted.
-            whole_parameter = parameter & " " & destination & " " & source
+            ' are quoted, so each stays one argument.
+            whole_parameter = parameter & " """ & destination & """ """ & source & """"
             writeLog("Backup started : " & tool & " " & whole_parameter, False)
             ' Process.Start does not wait for the tool, so "finished" is logged once the tool is
             ' launched, not when the backup completes.
@@ -343,7 +345,7 @@ Module file_drive_operations
         Dim deffilename As String = ""
         Dim myErr As Exception
         Try
-            deffilename = writeFileDialog("Select definition file to write...", "default.def")
+            deffilename = writeFileDialog("Select definition file to write...", "")
             If deffilename <> "" Then
                 formMain.lblDefinitionFile.Text = deffilename
                 Dim myDefFile As New StreamWriter(deffilename, False)
@@ -382,11 +384,12 @@ Module file_drive_operations
         Dim deffilename As String = ""
         Dim result As String
         Dim a As ArrayList = New ArrayList()
+        Dim myDefFile As StreamReader
         Dim myErr As Exception
         Try
             deffilename = browseFileDialog(True, True, "Select definition file to load...", "default.def")
             If deffilename <> "" Then
-                Dim myDefFile = New StreamReader(deffilename)
+                myDefFile = New StreamReader(deffilename)
                 formMain.lblDefinitionFile.Text = deffilename
                 ' Peek returns -1 at the end of the stream.
                 While (myDefFile.Peek() <> -1)
@@ -428,6 +431,8 @@ Module file_drive_operations
             End If
         Catch myErr
             writeLog("Write definition failed! Error : " & myErr.Message.ToString, True)
+        Finally
+            If Not myDefFile Is Nothing Then myDefFile.Close()
         End Try
     End Sub
 

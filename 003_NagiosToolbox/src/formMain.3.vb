@@ -162,11 +162,11 @@ Partial Public Class formMain
         'backups a folder by zipping a directory local
         'creating a zip file containing the current date in the name
         Dim zipyear As String = DateTime.Now.Year.ToString
-        ' Month and day are not zero-padded, so the suffix is the four-digit year followed by 2 to
-        ' 4 more digits; month 3 and day 5 give the year followed by "35". The archive name is
+        ' Month and day are zero-padded, so the suffix is the four-digit year followed by 4 more
+        ' digits; month 3 and day 5 give the year followed by "0305". The archive name is
         ' appended directly to the folder text, so "C:\nagios" becomes "C:\nagios" plus that
         ' suffix plus ".zip", next to the folder rather than inside it.
-        Dim zipdate As String = zipyear + DateTime.Now.Month.ToString + DateTime.Now.Day.ToString
+        Dim zipdate As String = zipyear + DateTime.Now.Month.ToString("00") + DateTime.Now.Day.ToString("00")
         backup(txtLocalNagiosDir.Text, txtLocalNagiosDir.Text + zipdate + ".zip", _
                txtCompressionTool.Text, txtCompressionCommandline.Text)
     End Sub
@@ -214,7 +214,9 @@ Partial Public Class formMain
             'If cancel was not clicked, continue
             If Not delRows = MsgBoxResult.Cancel Then
                 '(Re-) Open dialog
-                lblListFile.Text = browseFileDialog(True, True, "Select server list ...", lblListFile.Text.ToString)
+                Dim chosen As String = browseFileDialog(True, True, "Select server list ...", "")
+                If chosen = "" Then Exit Try
+                lblListFile.Text = chosen
 
                 'Clear rows if yes was clicked
                 If delRows = MsgBoxResult.Yes Then
@@ -364,6 +366,7 @@ Partial Public Class formMain
                     credentials.Domainname = txtDomain.Text
                     credentials.Password = txtPassword.Text
                     credentials.activate()
+                    If Not credentials.activated Then Exit Try
                     'stop service (not necessary, but safe)
                     operateResult = operate_service("STOP", txtServiceName.Text, comboSingleHost.Text, False)
                     'delte logfile
@@ -397,7 +400,7 @@ Partial Public Class formMain
                 ' This must build the name the same way as btnBackupNow_Click, so both buttons
                 ' produce archives named alike for the same day.
                 Dim zipyear As String = DateTime.Now.Year.ToString
-                Dim zipdate As String = zipyear + DateTime.Now.Month.ToString + DateTime.Now.Day.ToString
+                Dim zipdate As String = zipyear + DateTime.Now.Month.ToString("00") + DateTime.Now.Day.ToString("00")
                 backup(txtLocalNagiosDir.Text, txtLocalNagiosDir.Text + zipdate + ".zip", _
                        txtCompressionTool.Text, txtCompressionCommandline.Text)
                 ' The message box blocks until the user confirms. This keeps updateLocalNagiosDir

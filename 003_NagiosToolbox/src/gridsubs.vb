@@ -60,7 +60,7 @@ Module gridsubs
 
     ''' <summary>
     ''' Overwrites the file with columns 0 to 5 of every row, in the layout readGrid expects. A cell
-    ''' whose Value is Nothing makes ToString throw, and the error is logged.
+    ''' whose Value is Nothing is written as an empty field.
     ''' </summary>
     Sub writeGrid(ByVal dgv As DataGridView, ByVal filename As String)
         Dim writer As System.IO.StreamWriter
@@ -72,7 +72,7 @@ Module gridsubs
             For x As Integer = 0 To dgv.Rows.Count - 1
                 tmprow = ""
                 For y As Integer = 0 To 5
-                    tmp = dgv.Rows(x).Cells(y).Value.ToString
+                    tmp = Convert.ToString(dgv.Rows(x).Cells(y).Value)
                     tmprow = tmprow & tmp & ","
                 Next y
                 ' Drops the trailing comma, so six values give exactly five separators.
@@ -86,6 +86,8 @@ Module gridsubs
                 MsgBox("Grid write failed : " & ex.Message.ToString)
             End If
             writeLog("Grid write failed : " & ex.Message.ToString, True)
+        Finally
+            If Not writer Is Nothing Then writer.Close()
         End Try
     End Sub
 

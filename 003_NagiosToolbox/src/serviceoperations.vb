@@ -82,11 +82,12 @@ Module serviceoperations
                     stat = operate_service(operation, formMain.txtServiceName.Text, formMain.comboSingleHost.Text, True)
                 End If
 
-                newUser.deactivate()
             End If
 
         Catch ex As Exception
             writeLog("do_service failed! Error : " & ex.Message.ToString, True)
+        Finally
+            If newUser.activated Then newUser.deactivate()
         End Try
 
         Return stat

@@ -7,9 +7,9 @@ Module subsandfunctions
         If formMain.comboSingleHost.FindStringExact(hostname) < 0 Then 'singlehost does not exist
 
             If MsgBox("Server " & hostname & " does not exist in the servers list." & vbNewLine & "Do you want to add it?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                ' The values must follow the grid's column order: tick, host name, then three
-                ' empty columns.
-                formMain.DataGridViewServers.Rows.Add(New Object() {True, hostname, "", "", ""})
+                ' The values must follow the grid's column order: tick, host name, member tick,
+                ' then three empty columns.
+                formMain.DataGridViewServers.Rows.Add(New Object() {True, hostname, False, "", "", ""})
                 MsgBox(hostname & " added to the servers list." & vbNewLine & "Goto servers to edit entry!")
             End If
 

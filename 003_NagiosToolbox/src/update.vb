@@ -140,10 +140,30 @@ Module update
                         runas.Password = formMain.txtPassword.Text
 
 
-                        runas.activate()
-                        If runas.activated = True Then
+                        If formMain.chkSingleIsMember.Checked = True Then
+                            runas.activate()
+                            If runas.activated = True Then
 
-                            update_operation(operation, formMain.comboSingleHost.Text.ToString, "")
+                                update_operation(operation, formMain.comboSingleHost.Text.ToString, "")
+                            End If
+                        Else
+                            ' A non member is reached through a mapped drive, as in the multiple
+                            ' hosts branch: the chosen letter, else the first free one.
+                            If usedriveletter = Nothing Then
+                                For currentcharacter = Asc("A") To Asc("Z")
+                                    If isDriveLetterUsed(Chr(currentcharacter)) = False Then
+                                        usedriveletter = Chr(currentcharacter)
+                                        Exit For
+                                    End If
+                                Next
+                            End If
+                            host = formMain.comboSingleHost.Text.ToString
+                            If remoteDrive.MapDrive(usedriveletter, "\\" & host & Microsoft.VisualBasic.Left(formMain.txtPath.Text.ToString, 3), formMain.txtPasswordNonMember.Text, formMain.txtUserNonMember.Text) = True Then
+                                update_operation(operation, host, usedriveletter)
+                                remoteDrive.UnMapDrive(usedriveletter)
+                            Else
+                                writeLog("Do_Update failed: Drive mapping failed...", False)
+                            End If
                         End If
 
                       
@@ -153,8 +173,8 @@ Module update
 
 
                     End If
-                    ' This runs whether or not a host name was entered.
-                    runas.deactivate()
+                    ' This runs whether or not a host name was entered, after a logon.
+                    If runas.activated Then runas.deactivate()
 
                 End If
 
@@ -220,9 +240,8 @@ Module update
                     source = localnagiospath
                     hosttarget &= remotepath
 
-                    ' The service is stopped before copying so its files are not held open. If
-                    ' anything throws before START, the Catch is reached and the service stays
-                    ' stopped.
+                    ' The service is stopped before copying so its files are not held open, and
+                    ' started again even when the copy throws.
                     operate_service("STOP", formMain.txtServiceName.Text.ToString, host, False)
 
                     If formMain.chkDelDestDir.Checked = True Then
@@ -233,9 +252,11 @@ Module update
                     End If
 
                     'Recursively copy all config files
-                    RecursiveCopyFiles(source, hosttarget, True, True)
-
-                    operate_service("START", formMain.txtServiceName.Text.ToString, host, False)
+                    Try
+                        RecursiveCopyFiles(source, hosttarget, True, True)
+                    Finally
+                        operate_service("START", formMain.txtServiceName.Text.ToString, host, False)
+                    End Try
 
 
                 Case 2
