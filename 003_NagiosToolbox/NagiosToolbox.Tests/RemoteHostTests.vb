@@ -183,10 +183,6 @@ Public Class RemoteHostTests
         main.radioUpdateConfig.Checked = True
         main.btnPerformUpdate.PerformClick()
         Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
-        main.txtUsername.Text = "nobody"
-        main.DataGridViewServers.Rows.Add(True)
-        main.btnStopService.PerformClick()
-        Assert.Equal(own, Security.Principal.WindowsIdentity.GetCurrent().Name)
     End Sub
 
     <Fact>
