@@ -7,11 +7,11 @@ Imports System.DirectoryServices
 ''' the work, and the end entry is written even when the work fails.
 ''' </summary>
 Public Class formMain
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabUpdate.Click
+    Private Sub tabUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabUpdate.Click
 
     End Sub
 
-    Private Sub ToolTip1_Popup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ToolTips.Popup
+    Private Sub ToolTips_Popup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ToolTips.Popup
 
     End Sub
 

@@ -147,7 +147,7 @@ Partial Public Class formMain
         txtCompressionTool.Text = browseFileDialog(True, True, "Select compression tool...", txtCompressionTool.Text.ToString)
     End Sub
 
-    Private Sub btnBrowseForPSCP_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseForPSCP.Click
+    Private Sub btnBrowseForPSCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseForPSCP.Click
         'Name for selected file is written to the TextBox on the Form
         txtCopyEXELocation.Text = browseFileDialog(True, True, "Select file for data transfer...", txtCopyEXELocation.Text.ToString)
     End Sub
