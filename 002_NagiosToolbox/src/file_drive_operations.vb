@@ -151,7 +151,6 @@ Module file_drive_operations
     Public Sub copyAllFiles(ByVal sourcepath As String, ByVal destinationpath As String, ByVal overwrite As Boolean)
         Dim files As String() = System.IO.Directory.GetFiles(sourcepath)
         Dim s As String
-        Dim c As Integer = 0
         Dim d As Integer
         Dim filename As String
         Try
@@ -172,8 +171,6 @@ Module file_drive_operations
         Dim dirList As String()
         Dim y As Integer
         Dim filedirList() As String
-        Dim sourcdeDirRoot = sourceDir
-        Dim destDirRoot = destDir
         'destination of the file/directory = root of destination directory (something like "C:\Temp\") + filename of the file/directory which is located in sourceDirectory
         If Not sourceDir.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString()) Then sourceDir += System.IO.Path.DirectorySeparatorChar
 

@@ -370,7 +370,6 @@ Public Class formMain
     End Sub
 
     Private Sub comboDriveLetter_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim ir As Integer = 0
         ' 65 to 90 are the character codes of the letters A to Z.
         For iDriveLetter As Integer = 65 To 90
             If file_drive_operations.isDriveLetterUsed(Chr(iDriveLetter)) Then

@@ -46,23 +46,20 @@ Public Class Grid
     End Sub
 
     Public Sub Write()
-        Dim MyGrid As New DataGridView
         Try
             Dim line As String
             Dim entry As String
-            MyGrid = dgv
             Using objWriter As New System.IO.StreamWriter(fn)
                 For j = 0 To dgv.Rows.Count - 1 'Zeilen
                     line = ""
                     For i = 0 To 4 ' zu übertragende Spalten
-                        entry = Convert.ToString(MyGrid.Rows(j).Cells(i).Value)
+                        entry = Convert.ToString(dgv.Rows(j).Cells(i).Value)
                         line = line & entry & ","
                     Next
                     line = Left(line, Len(line) - 1)
                     objWriter.WriteLine(line)
                 Next
             End Using
-            MyGrid = Nothing
         Catch ex As Exception
             MsgBox("GRID write : " & ex.Message.ToString)
             Log.writeLog("GRID write : " & ex.Message.ToString)

@@ -21,7 +21,7 @@ Module serviceoperations
 						svCntrl.Stop()
 						svCntrl.WaitForStatus(ServiceControllerStatus.Stopped, New TimeSpan(0, 0, 30))
 					Case "STATUS"
-						MsgBox(CType(svCntrl.Status, ServiceControllerStatus).ToString)
+						MsgBox(svCntrl.Status.ToString)
 				End Select
 				If showmsg = True And Not UCase(operation) = "STATUS" Then
 					MsgBox(operation & "service " & svcname & " on " & machine)

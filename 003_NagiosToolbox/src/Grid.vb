@@ -33,7 +33,7 @@ Public Class Grid
                 Do While sr.Peek <> -1
                     ' Fields split on every comma with no quoting, so a value holding a comma
                     ' pushes the line into the old-format branch.
-                    sa = sr.ReadLine.Split(CType(",", String))
+                    sa = sr.ReadLine.Split(",")
 
                     ' Only five-field lines are kept as they stand; any other line keeps just its
                     ' second field as the key path, and a line without one is skipped.
@@ -64,16 +64,13 @@ Public Class Grid
         ' of the DataGrid to a comma delimited file
         Dim tempstr, value As String
         Dim cell As Integer
-        Dim gridCopy As New DataGridView
         Try
-            ' This names the same grid, not a copy.
-            gridCopy = dgv
             ' The file is overwritten, not appended.
             Using writeFile As New StreamWriter(fn)
                 For row As Integer = 0 To dgv.Rows.Count - 1
                     tempstr = ""
                     For cell = 0 To 4
-                        value = Convert.ToString(gridCopy.Rows(row).Cells(cell).Value)
+                        value = Convert.ToString(dgv.Rows(row).Cells(cell).Value)
                         tempstr = tempstr & value & ","
                     Next
                     ' Drop the trailing comma, so True,a,b,c,d, becomes True,a,b,c,d.
@@ -81,7 +78,6 @@ Public Class Grid
                     writeFile.WriteLine(tempstr)
                 Next
             End Using
-            gridCopy = Nothing
         Catch e As Exception
             If formMain.chkNotifications.Checked Then MsgBox("Grid write failed : " & e.Message.ToString)
             writeLog("Grid write failed : " & e.Message.ToString, True)

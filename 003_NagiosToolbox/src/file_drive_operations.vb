@@ -156,7 +156,6 @@ Module file_drive_operations
         Dim files() As String = Directory.GetFiles(sourcepath)
 
         Dim File As String
-        Dim file_counter As Integer = 0
         Dim k As Integer
         'Alle Datein des Folders auflisten
 
@@ -382,7 +381,6 @@ Module file_drive_operations
     Sub readDefFile()
 
         Dim deffilename As String = ""
-        Dim result As String
         Dim a As ArrayList = New ArrayList()
         Dim myDefFile As StreamReader
         Dim myErr As Exception

@@ -195,11 +195,9 @@ Module update
     Private Sub update_operation(ByVal operation As Integer, ByVal host As String, ByVal non_member_driveletter As String)
         Dim localnagiospath As String
         Dim hosttarget As String
-        Dim local_cfg_file As String
         Dim local_service_file As String
         Dim local_plugins_dir As String
         Dim source As String
-        Dim destination As String
         Dim remotepath As String
 
         'Prepare paths
