@@ -62,13 +62,13 @@ Module file_drive_operations
 
         Dim uc As New NewUserContext
         Dim c As Integer
-        Dim rows As Integer = formMain.DataGridViewServers.RowCount - 1
+        Dim lastrow As Integer = formMain.DataGridViewServers.RowCount - 1
         Try
             Dim server As String
 
 
             formMain.progress1.Minimum = 0
-            formMain.progress1.Maximum = rows
+            formMain.progress1.Maximum = lastrow
             formMain.progress1.Step = 1
             formMain.progress1.Visible = True
             formMain.lblprogress1.Visible = True

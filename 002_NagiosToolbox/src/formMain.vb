@@ -356,11 +356,11 @@ Public Class formMain
         ' Check grid for rows
         If DataGridViewServers.RowCount <> 0 Then
             Dim ir As Integer
-            Dim Boolean_Local As Boolean  'Local boolean var
+            Dim state As Boolean  'Local boolean var
             For ir = 0 To DataGridViewServers.RowCount - 1
                 ' A never-set Use cell reads as False, so toggling marks it as used.
-                Boolean_Local = DataGridViewServers.Rows(ir).Cells(0).Value
-                DataGridViewServers.Rows(ir).Cells(0).Value = Not Boolean_Local
+                state = DataGridViewServers.Rows(ir).Cells(0).Value
+                DataGridViewServers.Rows(ir).Cells(0).Value = Not state
             Next ir
         End If
     End Sub

@@ -103,11 +103,11 @@ Module gridsubs
         Dim server As String
         Dim tmp As String = ""
         Dim nuc As New NewUserContext
-        Dim rowcount = formMain.DataGridViewServers.RowCount - 1
+        Dim lastrow = formMain.DataGridViewServers.RowCount - 1
 
         Try
             If formMain.DataGridViewServers.RowCount <> 0 Then
-                For i As Integer = 0 To rowcount
+                For i As Integer = 0 To lastrow
                     If CBool(formMain.DataGridViewServers.Rows(i).Cells(0).Value) Then
                         server = formMain.DataGridViewServers.Rows(i).Cells(1).Value.ToString
                         ' When column 2 is set, the server name itself is used as the domain.
@@ -188,11 +188,11 @@ Module gridsubs
     End Sub
 
     Sub getIPs()
-        Dim rowcount = formMain.DataGridViewServers.RowCount - 1
+        Dim lastrow = formMain.DataGridViewServers.RowCount - 1
         Dim ipadress As String
 
         If formMain.DataGridViewServers.RowCount <> 0 Then
-            For i As Integer = 0 To rowcount
+            For i As Integer = 0 To lastrow
                 If CBool(formMain.DataGridViewServers.Rows(i).Cells(0).Value) Then
                     ipadress = getIP(formMain.DataGridViewServers.Rows(i).Cells(1).Value.ToString)
                     formMain.DataGridViewServers.Rows(i).Cells(6).Value = ipadress

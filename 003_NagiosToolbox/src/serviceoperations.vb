@@ -47,13 +47,13 @@ Module serviceoperations
 
     Public Function do_service(ByVal operation As String, ByVal multiple As Boolean) As String
         Dim hname As String
-        Dim rows As Integer
+        Dim lastrow As Integer
         Dim stat As String = ""
         Dim i As Integer
         Dim newUser As New NewUserContext
 
         ' This is the last row index. An empty grid gives -1.
-        rows = formMain.DataGridViewServers.RowCount - 1
+        lastrow = formMain.DataGridViewServers.RowCount - 1
 
         Try
 
@@ -67,7 +67,7 @@ Module serviceoperations
                 If multiple Then
 
                     If formMain.DataGridViewServers.RowCount <> 0 Then
-                        For i = 0 To rows
+                        For i = 0 To lastrow
                             ' Column 0 is the tick that selects the server, and column 1 holds the
                             ' host name.
                             If formMain.DataGridViewServers.Rows(i).Cells(0).Value Then

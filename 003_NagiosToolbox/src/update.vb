@@ -13,7 +13,7 @@ Module update
         Dim host As String
         Dim domain As Boolean
         Dim usedriveletter As String
-        Dim index As Integer
+        Dim lastrow As Integer
         Dim username As String = ""
         Dim password As String = ""
         Dim domainname As String = ""
@@ -21,7 +21,7 @@ Module update
         usedriveletter = formMain.cmbUseDriveLetter.Text.ToString
         ' Index of the last row, so the loop covers rows 0 to RowCount - 1. With no rows it is -1,
         ' which is why RowCount is checked before looping.
-        index = formMain.DataGridViewServers.RowCount - 1
+        lastrow = formMain.DataGridViewServers.RowCount - 1
         '  Prepare credentials
 
         Try
@@ -31,7 +31,7 @@ Module update
             If multiple = True Then
 
                 If formMain.DataGridViewServers.RowCount <> 0 Then
-                    For currentline = 0 To index
+                    For currentline = 0 To lastrow
                         ' A checkbox cell that was never touched holds Nothing, which converts to
                         ' False, so the row counts as not selected.
                         selected = formMain.DataGridViewServers.Rows(currentline).Cells(0).Value   ' host selected ?
