@@ -137,6 +137,16 @@ Module file_drive_operations
 
     End Function
 
+    ''' <summary>
+    ''' The first letter from A to Z that is not in use, or Nothing when all are.
+    ''' </summary>
+    Public Function firstFreeDriveLetter() As String
+        For currentcharacter As Integer = Asc("A") To Asc("Z")
+            If isDriveLetterUsed(Chr(currentcharacter)) = False Then Return Chr(currentcharacter)
+        Next
+        Return Nothing
+    End Function
+
     Public Sub copyFile(ByVal source As String, ByVal destination As String, ByVal overwrite As Boolean)
 
         Dim myErr As Exception

@@ -8,7 +8,6 @@ Module update
         ' One context is shared by every row; each domain row overwrites its credentials and
         ' activates it again before that host is updated.
         Dim runas As New NewUserContext
-        Dim currentcharacter As Integer
         Dim selected As Boolean
         Dim host As String
         Dim domain As Boolean
@@ -83,13 +82,7 @@ Module update
                                     ' letter stays in usedriveletter, so later non-domain rows
                                     ' reuse it without searching again. This works because each
                                     ' host's mapping is removed after its update.
-                                    For currentcharacter = Asc("A") To Asc("Z")
-                                        If isDriveLetterUsed(Chr(currentcharacter)) = False Then
-                                            usedriveletter = Chr(currentcharacter)
-
-                                            Exit For
-                                        End If
-                                    Next
+                                    usedriveletter = firstFreeDriveLetter()
                                     writeLog("Do_update : Autoselect driveletter " & usedriveletter & ":", False)
                                 Else
                                     writeLog("Do_update : Using driveletter " & usedriveletter & ":", False)
@@ -149,14 +142,7 @@ Module update
                         Else
                             ' A non member is reached through a mapped drive, as in the multiple
                             ' hosts branch: the chosen letter, else the first free one.
-                            If usedriveletter = Nothing Then
-                                For currentcharacter = Asc("A") To Asc("Z")
-                                    If isDriveLetterUsed(Chr(currentcharacter)) = False Then
-                                        usedriveletter = Chr(currentcharacter)
-                                        Exit For
-                                    End If
-                                Next
-                            End If
+                            If usedriveletter = Nothing Then usedriveletter = firstFreeDriveLetter()
                             host = formMain.comboSingleHost.Text.ToString
                             If remoteDrive.MapDrive(usedriveletter, "\\" & host & Microsoft.VisualBasic.Left(formMain.txtPath.Text.ToString, 3), formMain.txtPasswordNonMember.Text, formMain.txtUserNonMember.Text) = True Then
                                 update_operation(operation, host, usedriveletter)
